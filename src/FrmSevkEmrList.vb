@@ -7,7 +7,7 @@ Public Class FrmSevkEmrList
         Public Property SEVKEMRTAKIPNO As String = ""
         Public Property SEVKHARSTKKOD As String = ""
     End Class
-    Dim Result As List(Of IResult) = New List(Of IResult)
+    Public Result As List(Of IResult) = New List(Of IResult)
     Dim Baglan As SqlClient.SqlConnection = New SqlClient.SqlConnection(Islemler.Command.Connection.ConnectionString)
     Dim Msg As Obredex.Editors.Messages = New Obredex.Editors.Messages(Islemler.ApplicationName)
     Dim FormDialog As Boolean

@@ -241,7 +241,7 @@ Partial Class FrmSevkiyatEmr
         'GridColumn12
         '
         Me.GridColumn12.Caption = "Teslimat Şekli"
-        Me.GridColumn12.FieldName = "TESLIMACIKLAMA"
+        Me.GridColumn12.FieldName = "TESLIMATACIKLAMA"
         Me.GridColumn12.Name = "GridColumn12"
         Me.GridColumn12.OptionsColumn.AllowEdit = False
         Me.GridColumn12.Visible = True

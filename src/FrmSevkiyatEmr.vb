@@ -211,7 +211,7 @@ set SEVKEMRTAKIPNO=@Takip,SEVKHARSTKKOD=@StkKod,SEVKHARSTKCINS=@StkCins,
 SEVKHARMIKTAR='" & Convert.DecimalToSting(Miktar) & "',SEVKHARCARKOD=@CarKod,SEVKHARCARUNVAN=@CarUnvan,
 SEVKHARSIPMIKTAR='" & Convert.DecimalToSting(sipmiktar) & "',
 SEVKHARAMBALAJBRM=@AmbalajBrm,SEVKHARAMBALAJMIKTAR='" & Convert.DecimalToSting(ambalajmktr) & "',SEVKHARSIPREFNO='0'
-where SEVKHARID='" & Id & "'"
+where SEVKHARID='" & GridView1.GetRowCellValue(a, "SEVKHARID") & "'"
                         Kmt.Parameters.Clear()
                         Kmt.Parameters.AddWithValue("@Takip", takip)
                         Kmt.Parameters.AddWithValue("@StkKod", stkkod)
