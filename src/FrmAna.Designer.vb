@@ -85,7 +85,7 @@ Partial Class FrmAna
         '
         Me.barDockControlTop.Dock = System.Windows.Forms.DockStyle.Top
         Me.barDockControlTop.Manager = Me.BarManager1
-        Me.barDockControlTop.Size = New System.Drawing.Size(640, 24)
+        Me.barDockControlTop.Size = New System.Drawing.Size(900, 24)
         '
         'LabelControl1
         '
@@ -131,7 +131,7 @@ Partial Class FrmAna
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(640, 140)
+        Me.ClientSize = New System.Drawing.Size(900, 140)
         Me.Controls.Add(Me.txtCarKod)
         Me.Controls.Add(Me.LabelControl3)
         Me.Controls.Add(Me.cmbTeslim)

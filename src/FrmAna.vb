@@ -36,7 +36,7 @@ Public Class FrmAna
             If Secim.ShowDialog <> DialogResult.OK Then Exit Sub
             Dim Liste As List(Of Integer) = Secim.Result.Select(Function(r) r.SEVKHARID).ToList
             Dim frm As New FrmSevkBekleyenGiris(Liste, txtCarKod.Text.Trim)
-            frm.Show()
+            frm.ShowDialog()
         Catch ex As Exception
             Msg.Hata(ex)
         End Try
@@ -47,7 +47,7 @@ Public Class FrmAna
             Dim Secim As New FrmSiparisKalemList(FrmSiparisKalemList.GC.Satis, FrmSiparisKalemList.TeslimTipi.Bekliyor, True)
             If Secim.ShowDialog <> DialogResult.OK Then Exit Sub
             Dim frm As New FrmUretimBildirim(Secim.IResult(0).TakipNo, FrmUretimBildirim.BldType.TakipNo)
-            frm.Show()
+            frm.ShowDialog()
         Catch ex As Exception
             Msg.Hata(ex)
         End Try
@@ -58,7 +58,7 @@ Public Class FrmAna
             Dim Secim As New ObredexStokForms.FrmListStk(True)
             If Secim.ShowDialog <> DialogResult.OK Then Exit Sub
             Dim frm As New FrmUretimBildirim(Secim.Result(0).StkKod, FrmUretimBildirim.BldType.Stok)
-            frm.Show()
+            frm.ShowDialog()
         Catch ex As Exception
             Msg.Hata(ex)
         End Try

@@ -477,35 +477,18 @@ Namespace DevExpress.XtraEditors
             If Items Is Nothing Then Exit Sub
             Dim Shown = Properties.Columns.Where(Function(c) c.Visible).Select(Function(c) c.FieldName).ToList()
             If Shown.Count = 0 Then Shown.Add(Properties.DisplayMember)
-            Dim List As New ListBox With {.IntegralHeight = False, .Width = Math.Max(Width, 160)}
-            List.Height = Math.Min(240, Math.Max(1, Items.Count) * List.ItemHeight + 6)
+            ' One menu item a row: Mono's ListBox throws on clicks in a popup.
+            Dim Drop As New ToolStripDropDownMenu With {.ShowImageMargin = False}
             For Each Item In Items
-                List.Items.Add(New PopupRow With {.Item = Item, .Text = String.Join("   ", Shown.Select(Function(f) Convert.ToString(ListHelper.GetValue(Item, f), CultureInfo.CurrentCulture)))})
+                Dim Satir = Item
+                Dim Metin = String.Join("   ", Shown.Select(Function(f) Convert.ToString(ListHelper.GetValue(Satir, f), CultureInfo.CurrentCulture)))
+                Drop.Items.Add(New ToolStripMenuItem(Metin, Nothing, Sub()
+                                                                       EditValue = ListHelper.GetValue(Satir, Properties.ValueMember)
+                                                                       IsModified = True
+                                                                   End Sub))
             Next
-            Dim Drop As New ToolStripDropDown With {.Padding = Padding.Empty}
-            Drop.Items.Add(New ToolStripControlHost(List) With {.Padding = Padding.Empty, .AutoSize = False, .Size = List.Size})
-            Dim Pick = Sub()
-                           If List.SelectedItem Is Nothing Then Exit Sub
-                           EditValue = ListHelper.GetValue(DirectCast(List.SelectedItem, PopupRow).Item, Properties.ValueMember)
-                           IsModified = True
-                           Drop.Close()
-                       End Sub
-            AddHandler List.Click, Sub(s, e) Pick()
-            AddHandler List.KeyDown, Sub(s, e)
-                                         If e.KeyCode = Keys.Enter Then Pick()
-                                     End Sub
             Drop.Show(Me, New Point(0, Height))
-            List.Focus()
         End Sub
-
-        Private Class PopupRow
-            Public Item As Object
-            Public Text As String
-
-            Public Overrides Function ToString() As String
-                Return Text
-            End Function
-        End Class
     End Class
 
     Public Class SimpleButtonImageOptions

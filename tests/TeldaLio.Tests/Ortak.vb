@@ -74,6 +74,7 @@ Public Module Ortak
     ''' the newest modal window once it is shown.
     ''' </summary>
     Public Sub Cevapla(ParamArray Eylemler() As Action(Of Form))
+        Mesajlar.Clear()
         For Each e In Eylemler
             Cevaplar.Enqueue(e)
         Next
@@ -89,8 +90,9 @@ Public Module Ortak
         Dim Modal = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal AndAlso f.Visible)
         If Modal Is Nothing OrElse Modal.Tag Is Saat Then Exit Sub
         Modal.Tag = Saat
-        Dim Metin = Modal.Controls.Cast(Of Control).Select(Function(c) c.Text)
-        Mesajlar.Add(Modal.Text & ": " & String.Join(" ", Metin))
+        ' Mono's message box paints its text: it is read from the box itself.
+        Dim Alan = Modal.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Mesajlar.Add(If(Alan Is Nothing, Modal.Text, CStr(Alan.GetValue(Modal))))
         Cevaplar.Dequeue()(Modal)
     End Sub
 
@@ -99,7 +101,7 @@ Public Module Ortak
     Public ReadOnly Iptal As Action(Of Form) = Sub(f) f.DialogResult = DialogResult.Cancel
 
     ''' <summary>Raises a protected event method of a control, as a user's double-click or key would.</summary>
-    Public Sub Tetikle(Kontrol As Control, Olay As String, Arg As EventArgs)
-        GetType(Control).GetMethod(Olay, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Kontrol, {Arg})
+    Public Sub Tetikle(Kontrol As Object, Olay As String, ParamArray Args() As Object)
+        Kontrol.GetType.GetMethod(Olay, BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Public).Invoke(Kontrol, Args)
     End Sub
 End Module
