@@ -16,7 +16,8 @@ db_start() {
     if [ ! -f "$PGDATA_DIR/PG_VERSION" ]; then
         as_postgres "$PGBIN/initdb -D $PGDATA_DIR -A trust -U postgres -E UTF8" > /dev/null
     fi
-    as_postgres "$PGBIN/pg_ctl -D $PGDATA_DIR -l $PGDATA_DIR/log -w -o '-p $pgport -c listen_addresses=127.0.0.1 -c unix_socket_directories=$PGDATA_DIR' start" > /dev/null
+    as_postgres "$PGBIN/pg_ctl -D $PGDATA_DIR status" > /dev/null ||
+        as_postgres "$PGBIN/pg_ctl -D $PGDATA_DIR -l $PGDATA_DIR/log -w -o '-p $pgport -c listen_addresses=127.0.0.1 -c unix_socket_directories=$PGDATA_DIR' start" > /dev/null
     local psql="$PGBIN/psql -h 127.0.0.1 -p $pgport -U postgres -q"
     [ "$fresh" = 1 ] && $psql -c "DROP DATABASE IF EXISTS $db" postgres
     local pg="Host=127.0.0.1;Port=$pgport;Username=postgres;Database=$db"

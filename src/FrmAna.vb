@@ -47,7 +47,7 @@ Public Class FrmAna
             Dim Secim As New FrmSiparisKalemList(FrmSiparisKalemList.GC.Satis, FrmSiparisKalemList.TeslimTipi.Bekliyor, True)
             If Secim.ShowDialog <> DialogResult.OK Then Exit Sub
             Dim frm As New FrmUretimBildirim(Secim.IResult(0).TakipNo, FrmUretimBildirim.BldType.TakipNo)
-            frm.ShowDialog()
+            frm.Show()
         Catch ex As Exception
             Msg.Hata(ex)
         End Try
@@ -58,7 +58,7 @@ Public Class FrmAna
             Dim Secim As New ObredexStokForms.FrmListStk(True)
             If Secim.ShowDialog <> DialogResult.OK Then Exit Sub
             Dim frm As New FrmUretimBildirim(Secim.Result(0).StkKod, FrmUretimBildirim.BldType.Stok)
-            frm.ShowDialog()
+            frm.Show()
         Catch ex As Exception
             Msg.Hata(ex)
         End Try

@@ -67,6 +67,10 @@ Public Class SevkiyatTest
         Dim Baska = Emir(Car, T3, 5, 5)
         Dim Id = Emir(Car, T1, 10, 10)
         Emir(Car, T2, 8, 8, Id)
+        ' Other orders' lines: order Baska's, and the one whose SEVKHARID happens to equal this header's id.
+        Dim Digerleri = Function() String.Join("/", Tablo("SELECT SEVKHARID,SEVKEMRTAKIPNO,SEVKHARMIKTAR FROM TSEVKEMRHAR WHERE SEVKHARFISID<>@p0 AND (SEVKHARID=@p0 OR SEVKHARFISID=@p1) ORDER BY SEVKHARID", Id, Baska).
+                                           Rows.Cast(Of DataRow).Select(Function(r) String.Join(",", r.ItemArray)))
+        Dim Once = Digerleri()
         Dim Gorulen As String = Nothing, Satirlar = -1
         Using lst As New FrmSevkEmrList(False)
             lst.Show()
@@ -76,8 +80,11 @@ Public Class SevkiyatTest
                         Satirlar = V.DataRowCount
                         Gorulen = V.GetRowCellDisplayText(Satir(V, "SIPHARTAKIPNO", T1), e.GridColumn12)
                         V.SetRowCellValue(Satir(V, "SIPHARTAKIPNO", T1), "SIPHAREMRMIKTAR", 6D)
-                        e.SimpleButton2.PerformClick()
-                        If f.DialogResult = DialogResult.None Then f.Close()
+                        ' Mono's timer does not tick again inside its own Tick: Kaydet's boxes must open after it.
+                        f.BeginInvoke(Sub()
+                                          e.SimpleButton2.PerformClick()
+                                          If f.DialogResult = DialogResult.None Then f.Close()
+                                      End Sub)
                     End Sub, Tamam, Tamam)
             Tetikle(lst.GridControl1, "OnDoubleClick", EventArgs.Empty)
             Assert.Equal(0, Kalan)
@@ -87,8 +94,8 @@ Public Class SevkiyatTest
         Dim H = Hat(Id)
         Assert.Equal({T1, T2}, H.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("SEVKEMRTAKIPNO"))).ToArray)
         Assert.Equal({6D, 8D}, H.Rows.Cast(Of DataRow).Select(Function(r) CDec(r("SEVKHARMIKTAR"))).ToArray)
-        Dim B = Hat(Baska)
-        Assert.Equal({T3, "5"}, {CStr(B.Rows(0)("SEVKEMRTAKIPNO")), CDec(B.Rows(0)("SEVKHARMIKTAR")).ToString("0")})
+        Assert.Contains(T3, Once)
+        Assert.Equal(Once, Digerleri())
     End Sub
 
     <Fact>

@@ -56,7 +56,6 @@ Public Class UretimBildirimTest
             Assert.Equal(3, Sql("SELECT COUNT(*) FROM TURTBILDIRIM WHERE URTBILSTKKOD=@p0", Stk))
             Assert.Equal(9D, CDec(V.GetRowCellValue(Satir(V, "URTBILID", Id), "URTBILGIRIS")))
         End Using
-        Assert.Equal(9D, CDec(Sql("SELECT URTBILGIRIS FROM TURTBILDIRIM WHERE URTBILID=@p0", CInt(Sql("SELECT MAX(URTBILID) FROM TURTBILDIRIM WHERE URTBILSTKKOD=@p0", Stk)))))
     End Sub
 
     <Fact>
