@@ -41,6 +41,14 @@ Public Module Ortak
         End Using
     End Function
 
+    ''' <summary>The first row whose field shows the value; -1 when there is none.</summary>
+    Public Function Satir(V As DevExpress.XtraGrid.Views.Grid.GridView, Alan As String, Deger As Object) As Integer
+        For h = 0 To V.DataRowCount - 1
+            If String.Equals(V.GetRowCellValue(h, Alan)?.ToString, Deger.ToString) Then Return h
+        Next
+        Return -1
+    End Function
+
     ''' <summary>A code of its own for each test's rows.</summary>
     Public Function Kod(Onek As String) As String
         Return Onek & Guid.NewGuid.ToString("N").Substring(0, 8).ToUpper

@@ -9,14 +9,6 @@ Public Class SevkiyatTest
         Hazirla()
     End Sub
 
-    ''' <summary>The first row whose field shows the value; -1 when there is none.</summary>
-    Private Shared Function Satir(V As GridView, Alan As String, Deger As Object) As Integer
-        For h = 0 To V.DataRowCount - 1
-            If String.Equals(V.GetRowCellValue(h, Alan)?.ToString, Deger.ToString) Then Return h
-        Next
-        Return -1
-    End Function
-
     ''' <summary>Inserts a shipment order line (and its header when FisId is 0); returns the header id.</summary>
     Private Shared Function Emir(Car As String, Takip As String, Miktar As Decimal, SipMiktar As Decimal, Optional FisId As Integer = 0) As Integer
         If FisId = 0 Then FisId = CInt(Sql("INSERT INTO TSEVKEMR(SEVKEMRTAR,SEVKEMRILKKULKOD) VALUES(@p0,'TEST') SELECT SCOPE_IDENTITY()", Date.Today))

@@ -7,17 +7,9 @@ Public Class SiparisKalemTest
         Hazirla()
     End Sub
 
-    ''' <summary>The row handle of a tracking number in a grid, -1 when it is not listed.</summary>
-    Private Function Satir(v As DevExpress.XtraGrid.Views.Grid.GridView, Takip As String) As Integer
-        For i = 0 To v.DataRowCount - 1
-            If v.GetRowCellValue(i, "SIPHARTAKIPNO").ToString = Takip Then Return i
-        Next
-        Return -1
-    End Function
-
     ''' <summary>The first letters of those of the given tracking numbers that the list shows.</summary>
     Private Function Gorunen(frm As L, ParamArray Takipler() As String) As String
-        Return String.Concat(Takipler.Where(Function(t) Satir(frm.GridView2, t) >= 0).Select(Function(t) t(0)))
+        Return String.Concat(Takipler.Where(Function(t) Satir(frm.GridView2, "SIPHARTAKIPNO", t) >= 0).Select(Function(t) t(0)))
     End Function
 
     Private Function Ac(Gc As L.GC, Tes As L.TeslimTipi, Car As String) As L
@@ -45,7 +37,7 @@ Public Class SiparisKalemTest
             Using frm = Application.OpenForms.OfType(Of L).Last
                 Assert.Equal("Satış Açma - Bekleyen Sipariş Kalem Listesi", frm.Text)
                 Assert.Equal("A", Gorunen(frm, A, B, O))
-                Assert.Equal(10D, CDec(frm.GridView2.GetRowCellValue(Satir(frm.GridView2, A), "SIPHARKALMIKTAR")))
+                Assert.Equal(10D, CDec(frm.GridView2.GetRowCellValue(Satir(frm.GridView2, "SIPHARTAKIPNO", A), "SIPHARKALMIKTAR")))
             End Using
         End Using
     End Sub
@@ -67,7 +59,7 @@ Public Class SiparisKalemTest
         ' Bekliyor: firm opening lines with something left; G is fully on shipment orders.
         Using frm = Ac(L.GC.Satis, L.TeslimTipi.Bekliyor, Car)
             Assert.Equal("AH", Gorunen(frm, Hepsi))
-            Assert.Equal(4D, CDec(frm.GridView2.GetRowCellValue(Satir(frm.GridView2, H), "EMRMIKTAR")))
+            Assert.Equal(4D, CDec(frm.GridView2.GetRowCellValue(Satir(frm.GridView2, "SIPHARTAKIPNO", H), "EMRMIKTAR")))
         End Using
         Using frm = Ac(L.GC.Satis, L.TeslimTipi.TeslimEdildi, Car)
             Assert.Equal("Satış Açma - Teslim Edilen Sipariş Kalem Listesi", frm.Text)
@@ -76,9 +68,9 @@ Public Class SiparisKalemTest
         Using frm = Ac(L.GC.Satis, L.TeslimTipi.Tumu, Car)
             Assert.Equal("ACDEH", Gorunen(frm, Hepsi))
             Dim v = frm.GridView2
-            Assert.Equal("Satış Açma", CStr(v.GetRowCellValue(Satir(v, A), "TIP")))
-            Assert.Equal("Satış Kapama", CStr(v.GetRowCellValue(Satir(v, D), "TIP")))
-            Assert.Equal("Teklif", CStr(v.GetRowCellValue(Satir(v, E), "TIP")))
+            Assert.Equal("Satış Açma", CStr(v.GetRowCellValue(Satir(v, "SIPHARTAKIPNO", A), "TIP")))
+            Assert.Equal("Satış Kapama", CStr(v.GetRowCellValue(Satir(v, "SIPHARTAKIPNO", D), "TIP")))
+            Assert.Equal("Teklif", CStr(v.GetRowCellValue(Satir(v, "SIPHARTAKIPNO", E), "TIP")))
         End Using
         Using frm = Ac(L.GC.Alis, L.TeslimTipi.Tumu, Car)
             Assert.StartsWith("Alış", frm.Text)
@@ -102,7 +94,7 @@ Public Class SiparisKalemTest
         ' Nothing checked: the focused line is handed back (double-click).
         Using frm As New L(L.GC.Satis, L.TeslimTipi.Bekliyor, True)
             Cevapla(Sub(f)
-                        frm.GridView2.FocusedRowHandle = Satir(frm.GridView2, A)
+                        frm.GridView2.FocusedRowHandle = Satir(frm.GridView2, "SIPHARTAKIPNO", A)
                         Tetikle(frm.GridControl2, "OnDoubleClick", EventArgs.Empty)
                     End Sub)
             Assert.Equal(DialogResult.OK, frm.ShowDialog())
@@ -115,8 +107,8 @@ Public Class SiparisKalemTest
         Using frm As New L(L.GC.Satis, L.TeslimTipi.Bekliyor, True)
             Cevapla(Sub(f)
                         Dim v = frm.GridView2
-                        v.SelectRow(Satir(v, A)) : v.SelectRow(Satir(v, B))
-                        v.FocusedRowHandle = Satir(v, K)
+                        v.SelectRow(Satir(v, "SIPHARTAKIPNO", A)) : v.SelectRow(Satir(v, "SIPHARTAKIPNO", B))
+                        v.FocusedRowHandle = Satir(v, "SIPHARTAKIPNO", K)
                         Tetikle(frm.GridControl2, "OnKeyDown", New KeyEventArgs(Keys.Enter))
                     End Sub)
             Assert.Equal(DialogResult.OK, frm.ShowDialog())
@@ -153,7 +145,7 @@ Public Class SiparisKalemTest
         Using frm = Ac(L.GC.Satis, L.TeslimTipi.Tumu, Car)
             Dim v = frm.GridView2
             ' A closing line with the same tracking number: refused, nothing deleted.
-            v.FocusedRowHandle = Satir(v, T)
+            v.FocusedRowHandle = Satir(v, "SIPHARTAKIPNO", T)
             Cevapla(Tamam)
             frm.btnSil.PerformClick()
             Assert.Equal(0, Kalan)
@@ -161,13 +153,13 @@ Public Class SiparisKalemTest
             Assert.Equal(2, CInt(Sql("SELECT COUNT(*) FROM SIPHAR WHERE SIPHARTAKIPNO=@p0", T)))
             Assert.Equal(1, CInt(Sql("SELECT COUNT(*) FROM SIPFIS WHERE SIPFISREFNO=@p0", Ref1)))
             ' The question answered with Cancel deletes nothing.
-            v.FocusedRowHandle = Satir(v, A)
+            v.FocusedRowHandle = Satir(v, "SIPHARTAKIPNO", A)
             Cevapla(Iptal)
             frm.btnSil.PerformClick()
             Assert.Equal(0, Kalan)
             Assert.Equal(1, CInt(Sql("SELECT COUNT(*) FROM SIPHAR WHERE SIPHARTAKIPNO=@p0", A)))
             ' Another line remains on the order: only the line goes, the header stays.
-            v.FocusedRowHandle = Satir(v, A)
+            v.FocusedRowHandle = Satir(v, "SIPHARTAKIPNO", A)
             Cevapla(Tamam, Tamam)
             frm.btnSil.PerformClick()
             Assert.Equal(0, Kalan)
@@ -185,7 +177,7 @@ Public Class SiparisKalemTest
         Siparis(Car, B, 6, RefNo:=RefNo, SiraNo:=2)
         Dim Goster As String = Nothing
         Using frm = Ac(L.GC.Satis, L.TeslimTipi.Tumu, Car)
-            frm.GridView2.FocusedRowHandle = Satir(frm.GridView2, B)
+            frm.GridView2.FocusedRowHandle = Satir(frm.GridView2, "SIPHARTAKIPNO", B)
             Cevapla(Sub(f)
                         Dim s = CType(f, FrmSiparis)
                         Goster = String.Join("|", s.txtRefNo.Text, s.txtCarKod.Text, s.txtCarUnvan.Text, s.txtTarih.Text,
@@ -206,7 +198,7 @@ Public Class SiparisKalemTest
         Dim Oneri As New Dictionary(Of String, Decimal)
         Using frm = Ac(L.GC.Satis, L.TeslimTipi.Bekliyor, Car)
             Dim v = frm.GridView2
-            v.SelectRow(Satir(v, A)) : v.SelectRow(Satir(v, B))
+            v.SelectRow(Satir(v, "SIPHARTAKIPNO", A)) : v.SelectRow(Satir(v, "SIPHARTAKIPNO", B))
             Cevapla(Sub(f)
                         Dim g = CType(f, FrmSevkiyatEmr).GridView1
                         For i = 0 To g.DataRowCount - 1
