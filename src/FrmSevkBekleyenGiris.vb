@@ -153,6 +153,7 @@ WHERE BASMODUL=2 AND BASKONU=41 ORDER BY BASITEMNO"
         txtFatAdresNo.Properties.DataSource = dt2
         txtFatAdresNo.Properties.ValueMember = "BASITEMNO"
         txtFatAdresNo.Properties.DisplayMember = "BASKOD"
+        Baglan.Close()
 
     End Sub
 
@@ -423,7 +424,13 @@ WHERE BASMODUL=2 AND BASKONU=41 ORDER BY BASITEMNO"
                 Baglan.Close()
                 Msg.Mesaj(Msg.Saved, False)
             Catch ex As Exception
+                Try
+                    trn.Rollback()
+                Catch exx As Exception
+                End Try
+                Baglan.Close()
                 Msg.Hata(ex)
+                Exit Sub
             End Try
             Me.DialogResult = DialogResult.OK
         Catch ex As Exception

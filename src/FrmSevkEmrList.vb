@@ -53,10 +53,10 @@ Public Class FrmSevkEmrList
             ' no DataRow to read.
             If GridView1.FocusedRowHandle >= 0 Then
                 Dim Row As DataRow = GridView1.GetDataRow(GridView1.FocusedRowHandle)
-                ' A NULL in any of these four columns makes the String conversion throw, and the
-                ' empty Catch leaves the click without effect.
-                Dim SEVKEMRTAKIPNO As String = Row("SEVKEMRTAKIPNO")
-                Dim SEVKHARSTKKOD As String = Row("SEVKHARSTKKOD")
+                ' A NULL tracking number or stock code reads as empty. A NULL id still fails its
+                ' conversion, and the error is shown.
+                Dim SEVKEMRTAKIPNO As String = Row("SEVKEMRTAKIPNO").ToString
+                Dim SEVKHARSTKKOD As String = Row("SEVKHARSTKKOD").ToString
                 ' SEVKHARID has no grid column but comes from SELECT *, so the query must keep
                 ' returning it.
                 Dim SEVKHARID As String = Row("SEVKHARID")
@@ -75,7 +75,7 @@ Public Class FrmSevkEmrList
             End If
 
         Catch ex As Exception
-
+            Msg.Hata(ex)
         End Try
     End Sub
 

@@ -148,7 +148,7 @@ Partial Class FrmSevkiyatEmr
         Me.GridColumn6.Caption = "Kalan Sipariş Miktarı"
         Me.GridColumn6.DisplayFormat.FormatString = "n2"
         Me.GridColumn6.DisplayFormat.FormatType = DevExpress.Utils.FormatType.Numeric
-        Me.GridColumn6.FieldName = "SIPHAREMRMIKTAR"
+        Me.GridColumn6.FieldName = "SEVKHARKALMIKTAR"
         Me.GridColumn6.Name = "GridColumn6"
         Me.GridColumn6.OptionsColumn.AllowEdit = False
         Me.GridColumn6.Visible = True

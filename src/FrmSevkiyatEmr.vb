@@ -32,7 +32,7 @@ Public Class FrmSevkiyatEmr
                 ' earlier orders of 30 and 45 gives 25. Lines with nothing left are dropped.
                 ' Packaging quantity comes from TSIPHARTOPLAM subject 2 and packaging unit from
                 ' subject 1, defaulting to 0 and ''.
-                Kmt.CommandText = "SELECT *,(SELECT TESLIMATACIKLAMA FROM TTANTESLIMAT WHERE TESLIMID=(SELECT TEKFISTESLIMATSEKLI FROM " & Islemler.SirketName & "..TTEKFIS WHERE TEKFISSIPREFNO=SIPFISREFNO))TESLIMATACIKLAMA FROM(
+                Kmt.CommandText = "SELECT *,SS.SIPHAREMRMIKTAR AS SEVKHARKALMIKTAR,(SELECT TESLIMATACIKLAMA FROM TTANTESLIMAT WHERE TESLIMID=(SELECT TEKFISTESLIMATSEKLI FROM " & Islemler.SirketName & "..TTEKFIS WHERE TEKFISSIPREFNO=SIPFISREFNO))TESLIMATACIKLAMA FROM(
 select TOP 1 *,ISNULL((SELECT top 1 SHTTAMSAYI1 FROM TSIPHARTOPLAM WHERE SHTTIPI=SIPHARSIRANO AND SIPHARREFNO=SHTREFNO 
 AND SHTKONU='" & 2 & "'),0) SEVKHARAMBALAJMIKTAR ,
 ISNULL((SELECT top 1 SHTACIKLAMA1 FROM TSIPHARTOPLAM WHERE SHTTIPI=SIPHARSIRANO AND SIPHARREFNO=SHTREFNO 
@@ -48,9 +48,9 @@ AND SIPHARGCFLAG=2  AND SIPHARAKFLAG=1) SS WHERE SS.SIPHAREMRMIKTAR<>0"
                 Adaptor.Fill(Tablo)
             Next
 
-            ' The remaining quantity lands in SIPHAREMRMIKTAR, which both the read-only "Kalan"
-            ' column and the editable "Emir Miktarı" column are bound to, so the proposed order
-            ' quantity starts at the full remainder.
+            ' The remaining quantity lands in SIPHAREMRMIKTAR, which the editable "Emir Miktarı"
+            ' column is bound to, so the proposed order quantity starts at the full remainder. Its
+            ' copy SEVKHARKALMIKTAR feeds the read-only "Kalan" column and the check on save.
             GridControl1.DataSource = Tablo
             If Baglan.State = ConnectionState.Open Then Baglan.Close()
             Me.txtTarih.EditValue = Now
@@ -94,6 +94,7 @@ AND SIPHARGCFLAG=2  AND SIPHARAKFLAG=1) SS WHERE SS.SIPHAREMRMIKTAR<>0"
                 Oku.Close()
                 Bakiye = 0
             End If
+            Baglan.Close()
             Return Bakiye
         Catch ex As Exception
             Msg.Hata(ex)
@@ -116,9 +117,10 @@ AND SIPHARGCFLAG=2  AND SIPHARAKFLAG=1) SS WHERE SS.SIPHAREMRMIKTAR<>0"
         Try
             If txtTarih.EditValue Is Nothing Then txtTarih.EditValue = Now
             For a = 0 To GridView1.DataRowCount - 1
-                ' An empty cell counts as 0, and rows with 0 skip the limit check entirely.
+                ' An empty cell counts as 0, and rows with 0 skip the limit check entirely. The limit
+                ' is the remainder after the other shipment orders of the tracking number.
                 Dim Talep As Decimal = If(CType(GridView1.GetRowCellValue(a, "SIPHAREMRMIKTAR"), Object).ToString.Trim = "", 0, CDec(CType(GridView1.GetRowCellValue(a, "SIPHAREMRMIKTAR"), Object).ToString.Trim))
-                Dim Kalan As Decimal = If(CType(GridView1.GetRowCellValue(a, "SIPHARKALMIKTAR"), Object).ToString.Trim = "", 0, CDec(CType(GridView1.GetRowCellValue(a, "SIPHARKALMIKTAR"), Object).ToString.Trim))
+                Dim Kalan As Decimal = If(CType(GridView1.GetRowCellValue(a, "SEVKHARKALMIKTAR"), Object).ToString.Trim = "", 0, CDec(CType(GridView1.GetRowCellValue(a, "SEVKHARKALMIKTAR"), Object).ToString.Trim))
                 If Talep <> 0 Then
                     If Talep > Kalan Then
                         Msg.Mesaj("Emir Miktarı Kalan Sipariş Miktarından Büyük Olamaz ...", True)
@@ -247,7 +249,8 @@ where SEVKHARID='" & GridView1.GetRowCellValue(a, "SEVKHARID") & "'"
     ''' <summary>
     ''' Loads a saved order. The line columns are aliased to the names Yeni produces, so the grid,
     ''' colouring and save code work unchanged. Lines are joined to open sales lines only, so a line
-    ''' whose sales line is no longer open is not shown.
+    ''' whose sales line is no longer open is not shown. A line's remainder leaves out its own
+    ''' quantity.
     ''' </summary>
     Public Sub Eski(ByVal EmrId As Integer)
         Try
@@ -265,7 +268,9 @@ where SEVKHARID='" & GridView1.GetRowCellValue(a, "SEVKHARID") & "'"
                 Kmt.CommandText = "SELECT [SEVKHARID], [SEVKHARFISID], [SEVKEMRTAKIPNO] SIPHARTAKIPNO,
 [SEVKHARSTKKOD] SIPHARSTKKOD, [SEVKHARSTKCINS] SIPHARSTKCINS,SEVKHARSIPMIKTAR SIPHARMIKTAR,
 [SEVKHARMIKTAR] SIPHAREMRMIKTAR, [SEVKHARCARKOD] SIPFISCARKOD, [SEVKHARCARUNVAN] SIPFISCARUNVAN,
-ISNULL((SELECT TESLIMATACIKLAMA FROM TTANTESLIMAT WHERE TESLIMID=SIPFISACIKLAMA2),'') AS TESLIMATACIKLAMA,SIPHAR.*,SEVKHARAMBALAJMIKTAR,SEVKHARAMBALAJBRM FROM TSEVKEMRHAR,
+ISNULL((SELECT TESLIMATACIKLAMA FROM TTANTESLIMAT WHERE TESLIMID=SIPFISACIKLAMA2),'') AS TESLIMATACIKLAMA,SIPHAR.*,SEVKHARAMBALAJMIKTAR,SEVKHARAMBALAJBRM,
+SIPHAR.SIPHARMIKTAR-ISNULL((SELECT SUM(DIGER.SEVKHARMIKTAR) FROM " & Islemler.SirketName & "..TSEVKEMRHAR DIGER WHERE DIGER.SEVKEMRTAKIPNO=SIPHAR.SIPHARTAKIPNO
+AND DIGER.SEVKHARID<>TSEVKEMRHAR.SEVKHARID),0) AS SEVKHARKALMIKTAR FROM " & Islemler.SirketName & "..TSEVKEMRHAR,
 (SELECT * FROM " & Islemler.SirketName & "..SIPHAR WITH(NOLOCK), " & Islemler.SirketName & "..SIPFIS WITH(NOLOCK) WHERE SIPFISREFNO=SIPHARREFNO AND SIPHARGCFLAG=2 AND SIPHARAKFLAG=1)SIPHAR  WHERE SEVKHARFISID='" & EmrId & "'
 AND SIPHAR.SIPHARTAKIPNO=SEVKEMRTAKIPNO"
                 Dim Adaptor As New SqlDataAdapter(Kmt)

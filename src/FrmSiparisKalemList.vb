@@ -268,11 +268,11 @@ Public Class FrmSiparisKalemList
             Dim dr As SqlDataReader = cmd.ExecuteReader
             If dr.Read Then
                 Msg.Mesaj("Teslim Edilmiş Sipariş Kalemi Silenemez ...", True)
-                dr.Close() : Exit Sub
+                dr.Close() : Baglan.Close() : Exit Sub
             Else
                 dr.Close()
                 If Msg.Sor(Msg.AskDelete, True) = DialogResult.OK Then
-                Else : Exit Sub
+                Else : Baglan.Close() : Exit Sub
                 End If
             End If
             ' The count is taken before the transaction starts. When no other line shares the

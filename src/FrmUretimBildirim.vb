@@ -52,7 +52,7 @@ WHERE STOK_KODU=@Kod"
                 txtTakipNo.Text = ""
                 txtStkKod.Text = Dr("STKKOD").ToString.Trim
                 txtStkCins.Text = Dr("STKCINSI").ToString.Trim
-                txtBirim.Text = Dr("STKBIRIM")
+                txtBirim.Text = Dr("STKBIRIM").ToString.Trim
                 txtUrtMiktar.EditValue = 0D
                 Dr.Close()
                 ' Only the stock path fills the grid; a tracking-number lookup leaves it empty.
@@ -61,11 +61,13 @@ WHERE STOK_KODU=@Kod"
                 Dr.Close()
             End If
         End If
+        Baglan.Close()
     End Sub
     Private Sub Liste(Komut As SqlCommand)
-        ' There is no filter, so every report in the table is listed, whatever product was loaded.
-        ' The command keeps its earlier parameters; this text uses none.
-        Komut.CommandText = "SELECT * FROM TURTBILDIRIM ORDER BY URTBILILKTAR,URTBILID"
+        ' Only the loaded product's reports are listed. The command keeps its earlier parameters,
+        ' so this one has a name of its own.
+        Komut.CommandText = "SELECT * FROM TURTBILDIRIM WHERE URTBILSTKKOD=@ListeStkKod ORDER BY URTBILILKTAR,URTBILID"
+        Komut.Parameters.AddWithValue("@ListeStkKod", txtStkKod.Text.Trim)
         Dim Adp As New SqlDataAdapter(Komut)
         Dim Dt As New DataTable
         Adp.Fill(Dt)
@@ -131,6 +133,7 @@ URTBILGIRIS=@Giris where URTBILID=@Id"
             End If
             txtId.Text = Id
             Liste(Komut)
+            Baglan.Close()
             ' Setting DialogResult closes the form when it was opened with ShowDialog.
             Me.DialogResult = DialogResult.OK
         Catch ex As Exception
@@ -144,7 +147,7 @@ URTBILGIRIS=@Giris where URTBILID=@Id"
             Dim Frm As New ObredexForms.FrmExport(GridView1, Text)
             Frm.ShowDialog()
         Catch ex As Exception
-
+            Msg.Hata(ex)
         End Try
     End Sub
 End Class

@@ -201,18 +201,20 @@ Public Class SevkiyatTest
         Siparis(Car, T2, 5, RefNo:=RefNo, SiraNo:=2)
         ' 120 characters fit SIPHAR.SIPHARSTKCINS (150) but not TSEVKEMRHAR.SEVKHARSTKCINS (100).
         Sql("UPDATE SIPHAR SET SIPHARSTKCINS=@p0 WHERE SIPHARTAKIPNO=@p1", New String("X"c, 120), T2)
-        ' The ERP has delivered 6 of T1's 10: Yeni still proposes 10, only 4 are left to order.
-        Sql("UPDATE SIPHAR SET SIPHARKALMIKTAR=4 WHERE SIPHARTAKIPNO=@p0", T1)
-        Dim Son = CInt(Sql("SELECT ISNULL(MAX(SEVKEMRID),0) FROM TSEVKEMR"))
-        Dim Yazilan = Function() CInt(Sql("SELECT COUNT(*) FROM TSEVKEMRHAR WHERE SEVKEMRTAKIPNO IN (@p0,@p1)", T1, T2)) +
+        ' An earlier shipment order holds 6 of T1's 10: 4 are left, while the ERP's own remainder is still 10.
+        Dim Son = Emir(Car, T1, 6, 10)
+        Dim Yazilan = Function() CInt(Sql("SELECT COUNT(*) FROM TSEVKEMRHAR WHERE SEVKEMRTAKIPNO IN (@p0,@p1) AND SEVKHARFISID>@p2", T1, T2, Son)) +
                                  CInt(Sql("SELECT COUNT(*) FROM TSEVKEMR WHERE SEVKEMRID>@p0", Son))
         Using frm As New FrmSevkiyatEmr
             Assert.False(frm.Yeni(New List(Of String) From {T1, T2}))
             frm.Show()
             Dim V = frm.GridView1
             Dim H1 = Satir(V, "SIPHARTAKIPNO", T1)
-            Assert.Equal(10D, CDec(V.GetRowCellValue(H1, "SIPHAREMRMIKTAR")))
-            Cevapla(Tamam)
+            Assert.Equal(4D, CDec(V.GetRowCellValue(H1, "SIPHAREMRMIKTAR")))
+            V.SetRowCellValue(H1, "SIPHAREMRMIKTAR", 10D)
+            Assert.Equal(4D.ToString("n2"), V.GetRowCellDisplayText(H1, frm.GridColumn6))
+            ' Cancel: were the save asked instead, nothing would be written either.
+            Cevapla(Iptal)
             frm.SimpleButton2.PerformClick()
             Assert.Equal(0, Kalan)
             Assert.Equal("Emir Miktarı Kalan Sipariş Miktarından Büyük Olamaz ...", Assert.Single(Mesajlar))

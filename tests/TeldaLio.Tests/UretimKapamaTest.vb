@@ -32,14 +32,14 @@ Public Class UretimBildirimTest
         ' Later id, earlier date: the list runs by date first.
         Dim T = New Date(1950, 1, 1).AddMinutes(New Random().Next(1, 20000000))
         Dim A = Bildirim(Stk, 10, 0, T.AddMinutes(1)), B = Bildirim(Stk, 5, 3, T)
+        ' Another product's report, between the two: neither listed nor in the balance.
+        Bildirim(Kod("S"), 50, 0, T.AddSeconds(30))
         Using frm As New FrmUretimBildirim(Stk, FrmUretimBildirim.BldType.Stok)
             frm.Show()
             Assert.Equal({"", Stk, "Vida", "KG"}, {frm.txtTakipNo.Text, frm.txtStkKod.Text, frm.txtStkCins.Text, frm.txtBirim.Text})
-            Dim V = frm.GridView1, hA = Satir(V, "URTBILID", A), hB = Satir(V, "URTBILID", B)
-            Assert.Equal(hB + 1, hA)
-            Dim Once = If(hB = 0, 0D, CDec(V.GetRowCellValue(hB - 1, "SIPHARBAKIYE")))
-            Assert.Equal(Once + 2D, CDec(V.GetRowCellValue(hB, "SIPHARBAKIYE")))
-            Assert.Equal(Once + 12D, CDec(V.GetRowCellValue(hA, "SIPHARBAKIYE")))
+            Dim V = frm.GridView1
+            Assert.Equal({B, A}, Enumerable.Range(0, V.DataRowCount).Select(Function(h) CInt(V.GetRowCellValue(h, "URTBILID"))))
+            Assert.Equal({2D, 12D}, Enumerable.Range(0, 2).Select(Function(h) CDec(V.GetRowCellValue(h, "SIPHARBAKIYE"))))
 
             frm.txtUrtMiktar.EditValue = 7.5D
             Cevapla(Tamam)
@@ -61,9 +61,11 @@ Public Class UretimBildirimTest
     <Fact>
     Public Sub BosVeSifirMiktarReddedilir()
         Dim Stk = Kod("S")
-        Sql("INSERT INTO STKKART(STKKOD,STKCINSI,STKBIRIM) VALUES(@p0,'Vida','KG')", Stk)
+        ' A stock card without a unit opens all the same.
+        Sql("INSERT INTO STKKART(STKKOD,STKCINSI,STKBIRIM) VALUES(@p0,'Vida',NULL)", Stk)
         Using frm As New FrmUretimBildirim(Stk, FrmUretimBildirim.BldType.Stok)
             frm.Show()
+            Assert.Equal({Stk, ""}, {frm.txtStkKod.Text, frm.txtBirim.Text})
             For Each Deger In {Nothing, CObj(0D)}
                 frm.txtUrtMiktar.EditValue = Deger
                 ' Cancel: were the save asked instead, nothing would be written either.
@@ -223,6 +225,7 @@ Public Class SevkKapamaTest
         Dim Car = Kod("C"), Takip = Kod("T")
         Siparis(Car, Takip, 100)
         Dim Sevk = Kur(Car, Takip)
+        Sql("UPDATE SIPHAR SET SIPHARTERMINTAR=NULL WHERE SIPHARTAKIPNO=@p0", Takip)
         Using frm As New FrmSevkBekleyenGiris(New List(Of Integer) From {Sevk}, Car)
             frm.Show()
             Cevapla(Iptal)
@@ -235,6 +238,14 @@ Public Class SevkKapamaTest
             frm.btnKaydet.PerformClick()
             Assert.Equal(0, Kalan)
             Assert.Equal("Sipariş Tarihi Bugünden Küçük Olamaz ...", Mesajlar.Single)
+            ' The line has no due date and fails on save: the error is shown and no transaction is
+            ' left pending.
+            frm.txtSiparisTarihi.EditValue = Date.Today
+            Cevapla(Tamam, Tamam)
+            frm.btnKaydet.PerformClick()
+            Assert.Equal(0, Kalan)
+            Assert.Contains("Date", Mesajlar(1))
+            Assert.Equal(0, CInt(Sql("SELECT COUNT(*) FROM pg_stat_activity WHERE state='idle in transaction'")))
         End Using
         Assert.Equal(0, Sql("SELECT COUNT(*) FROM SIPFIS WHERE SIPFISCARKOD=@p0 AND SIPFISAKFLAG=2", Car))
         Assert.Equal(0, Sql("SELECT SEVKHARSIPREFNO FROM TSEVKEMRHAR WHERE SEVKHARID=@p0", Sevk))
