@@ -2,7 +2,6 @@ Imports System.Globalization
 Imports System.Threading
 Imports ObredexCommon
 Imports ObredexCommon.Obredex.Data.Eta.Models
-Imports DevExpress.XtraGrid.Views.Grid
 
 Public Class UretimBildirimTest
     Public Sub New()
@@ -11,10 +10,6 @@ Public Class UretimBildirimTest
 
     Private Shared Function Bildirim(Stk As String, Giris As Decimal, Cikis As Decimal, Tarih As Date) As Integer
         Return CInt(Sql("INSERT INTO TURTBILDIRIM(URTBILSTKKOD,URTBILGIRIS,URTBILCIKIS,URTBILILKTAR) VALUES(@p0,@p1,@p2,@p3) SELECT SCOPE_IDENTITY()", Stk, Giris, Cikis, Tarih))
-    End Function
-
-    Friend Shared Function Satir(V As GridView, Alan As String, Deger As Object) As Integer
-        Return Enumerable.Range(0, V.DataRowCount).First(Function(h) CInt(V.GetRowCellValue(h, Alan)) = CInt(Deger))
     End Function
 
     <Fact>
