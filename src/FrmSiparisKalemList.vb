@@ -67,12 +67,6 @@ Public Class FrmSiparisKalemList
             Else
                 Me.Text = "Satış "
             End If
-
-            If GcFlag = GC.Alis Then
-                Me.Text = "Alış "
-            Else
-                Me.Text = "Satış "
-            End If
             If TesFlag = TeslimTipi.Bekliyor Then
                 Me.Text += "Açma - Bekleyen Sipariş Kalem Listesi"
             ElseIf TesFlag = TeslimTipi.TeslimEdildi Then
@@ -98,7 +92,7 @@ Public Class FrmSiparisKalemList
             cmd.Connection = Baglan
             ' Tumu adds no delivery filter; TeslimEdildi keeps lines with no remaining quantity;
             ' Bekliyor keeps lines with some quantity still left.
-            Dim MuhSttFlag As String = If((TesFlag = TeslimTipi.Tumu), "1=1", If((TesFlag = TeslimTipi.TeslimEdildi), "SIPHARKALMIKTAR<=0", "SIPHARKALMIKTAR>0"))
+            Dim MuhSttFlag As String = If(TesFlag = TeslimTipi.Tumu, "1=1", If(TesFlag = TeslimTipi.TeslimEdildi, "SIPHARKALMIKTAR<=0", "SIPHARKALMIKTAR>0"))
             Dim cari As String = "and SIPFISCARKOD=@CARKOD"
             If CarKod <> "" Then cmd.Parameters.AddWithValue("@CARKOD", CarKod)
             ' Lines whose quantity is fully covered by shipment orders are hidden by the outer
@@ -116,15 +110,15 @@ Public Class FrmSiparisKalemList
                 & "ISNULL((SELECT SUM(URTBILGIRIS)-SUM(URTBILCIKIS) FROM TURTBILDIRIM WHERE URTBILSTKKOD=SIPHARSTKKOD GROUP BY URTBILSTKKOD),0) AS HAZIR," & vbNewLine _
                 & "CASE WHEN SIPFISKESINFLAG=1 THEN CASE WHEN SIPHARGCFLAG=1 THEN 'Alış' ELSE 'Satış' END + CASE WHEN SIPHARAKFLAG=1 THEN ' Açma' ELSE ' Kapama' END ELSE 'Teklif' END  TIP" & vbNewLine _
                 & "from " & Islemler.SirketName & "..SIPFIS WITH(NOLOCK), " & Islemler.SirketName & "..SIPHAR WITH(NOLOCK) WHERE SIPHARREFNO=SIPFISREFNO AND " & vbNewLine _
-                & "SIPFISGCFLAG=" & If(GcFlag = 0, "SIPFISGCFLAG", GcFlag) & " " & If(CarKod = "", "", cari) & vbNewLine _
+                & "SIPFISGCFLAG=" & If(GcFlag = GC.Tumu, "SIPFISGCFLAG", GcFlag) & " " & If(CarKod = "", "", cari) & vbNewLine _
                 & "and " & MuhSttFlag & vbNewLine _
                 & "and " & If(TesFlag = TeslimTipi.Bekliyor, "SIPHARAKFLAG=1", "1=1") & vbNewLine _
                 & "and " & If(TesFlag = TeslimTipi.Bekliyor, "SIPFISKESINFLAG=1", "1=1") & vbNewLine _
                 & ")mm where mm.SIPHARMIKTAR-EMRMIKTAR<>0 ORDER BY SIPHARTAR DESC,SIPHARREFNO DESC,SIPHARSIRANO"
             Dim adp As New SqlDataAdapter(cmd)
-            Dim ds As New DataTable
-            adp.Fill(ds)
-            GridControl2.DataSource = ds
+            Dim dt As New DataTable
+            adp.Fill(dt)
+            GridControl2.DataSource = dt
             If Baglan.State = ConnectionState.Open Then Baglan.Close()
         Catch ex As Exception
             Msg.Hata(ex)
@@ -236,21 +230,20 @@ Public Class FrmSiparisKalemList
 
     End Sub
 
-    Private Sub GridView1_CustomColumnDisplayText(ByVal sender As System.Object, ByVal e As DevExpress.XtraGrid.Views.Base.CustomColumnDisplayTextEventArgs) Handles GridView2.CustomColumnDisplayText
+    Private Sub GridView2_CustomColumnDisplayText(ByVal sender As System.Object, ByVal e As DevExpress.XtraGrid.Views.Base.CustomColumnDisplayTextEventArgs) Handles GridView2.CustomColumnDisplayText
         Try
             If e.Column.FieldName = "SIPHARTERMINTAR" Or e.Column.FieldName = "SIPHARTESSONTAR" Then
                 ' Null dates and dates in the year 1900 are shown as blank.
-                e.DisplayText = If((IsDBNull(e.Value) Or e.Value Is Nothing), "", If(CDate(e.Value).Year = 1900, "", e.Value))
+                e.DisplayText = If(IsDBNull(e.Value) Or e.Value Is Nothing, "", If(CDate(e.Value).Year = 1900, "", e.Value))
             End If
         Catch ex As Exception
         End Try
     End Sub
 
     ''' <summary>
-    ''' This is the handler for btnSil, not BarButtonItem6. It deletes only the focused line,
-    ''' whatever rows are checked.
+    ''' Deletes only the focused line, whatever rows are checked.
     ''' </summary>
-    Private Sub BarButtonItem6_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnSil.ItemClick
+    Private Sub btnSil_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnSil.ItemClick
         Try
             If GridView2.FocusedRowHandle < 0 Then Exit Sub
             Dim SipRefNo As Integer = GridView2.GetFocusedRowCellValue("SIPHARREFNO").ToString.Trim
@@ -306,7 +299,7 @@ Public Class FrmSiparisKalemList
         End Try
     End Sub
 
-    Private Sub BarButtonItem6_ItemClick_1(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem6.ItemClick
+    Private Sub BarButtonItem6_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem6.ItemClick
         Try
             Try
                 Dim takiplist As New List(Of String)
