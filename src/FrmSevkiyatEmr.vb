@@ -34,9 +34,9 @@ Public Class FrmSevkiyatEmr
                 ' subject 1, defaulting to 0 and ''.
                 Kmt.CommandText = "SELECT *,SS.SIPHAREMRMIKTAR AS SEVKHARKALMIKTAR,(SELECT TESLIMATACIKLAMA FROM TTANTESLIMAT WHERE TESLIMID=(SELECT TEKFISTESLIMATSEKLI FROM " & Islemler.SirketName & "..TTEKFIS WHERE TEKFISSIPREFNO=SIPFISREFNO))TESLIMATACIKLAMA FROM(
 select TOP 1 *,ISNULL((SELECT top 1 SHTTAMSAYI1 FROM TSIPHARTOPLAM WHERE SHTTIPI=SIPHARSIRANO AND SIPHARREFNO=SHTREFNO 
-AND SHTKONU='" & 2 & "'),0) SEVKHARAMBALAJMIKTAR ,
+AND SHTKONU='2'),0) SEVKHARAMBALAJMIKTAR ,
 ISNULL((SELECT top 1 SHTACIKLAMA1 FROM TSIPHARTOPLAM WHERE SHTTIPI=SIPHARSIRANO AND SIPHARREFNO=SHTREFNO 
-AND SHTKONU='" & 1 & "'),'') SEVKHARAMBALAJBRM,
+AND SHTKONU='1'),'') SEVKHARAMBALAJBRM,
 SIPHARMIKTAR-ISNULL((SELECT SUM(SEVKHARMIKTAR) FROM " & Islemler.SirketName & "..TSEVKEMRHAR
 WHERE SEVKEMRTAKIPNO=SIPHARTAKIPNO),0) AS SIPHAREMRMIKTAR FROM " & Islemler.SirketName & "..SIPHAR WITH(NOLOCK), " & Islemler.SirketName & "..SIPFIS WITH(NOLOCK) 
 WHERE SIPHARTAKIPNO=@TakipNo AND SIPFISREFNO=SIPHARREFNO
@@ -119,8 +119,8 @@ AND SIPHARGCFLAG=2  AND SIPHARAKFLAG=1) SS WHERE SS.SIPHAREMRMIKTAR<>0"
             For a = 0 To GridView1.DataRowCount - 1
                 ' An empty cell counts as 0, and rows with 0 skip the limit check entirely. The limit
                 ' is the remainder after the other shipment orders of the tracking number.
-                Dim Talep As Decimal = If(CType(GridView1.GetRowCellValue(a, "SIPHAREMRMIKTAR"), Object).ToString.Trim = "", 0, CDec(CType(GridView1.GetRowCellValue(a, "SIPHAREMRMIKTAR"), Object).ToString.Trim))
-                Dim Kalan As Decimal = If(CType(GridView1.GetRowCellValue(a, "SEVKHARKALMIKTAR"), Object).ToString.Trim = "", 0, CDec(CType(GridView1.GetRowCellValue(a, "SEVKHARKALMIKTAR"), Object).ToString.Trim))
+                Dim Talep As Decimal = If(GridView1.GetRowCellValue(a, "SIPHAREMRMIKTAR").ToString.Trim = "", 0, CDec(GridView1.GetRowCellValue(a, "SIPHAREMRMIKTAR").ToString.Trim))
+                Dim Kalan As Decimal = If(GridView1.GetRowCellValue(a, "SEVKHARKALMIKTAR").ToString.Trim = "", 0, CDec(GridView1.GetRowCellValue(a, "SEVKHARKALMIKTAR").ToString.Trim))
                 If Talep <> 0 Then
                     If Talep > Kalan Then
                         Msg.Mesaj("Emir Miktarı Kalan Sipariş Miktarından Büyük Olamaz ...", True)
@@ -146,7 +146,7 @@ AND SIPHARGCFLAG=2  AND SIPHARAKFLAG=1) SS WHERE SS.SIPHAREMRMIKTAR<>0"
             Baglan.Open()
             Dim Kmt As New SqlCommand
             Kmt.Connection = Baglan
-            Dim Tarih As String = Convert.DateToSting(CStr(txtTarih.EditValue))
+            Dim Tarih As String = Convert.DateToSting(txtTarih.EditValue)
             ' yyyyMMdd without separators is read the same way by SQL Server under any language
             ' setting.
             Dim Kayit As String = Now.ToString("yyyyMMdd HH:mm:ss")
@@ -163,17 +163,16 @@ VALUES('" & Tarih & "','" & Kayit & "','" & Islemler.KulKod & "','" & Kayit & "'
 select scope_identity()"
                     Id = CInt(Kmt.ExecuteScalar())
                     For a = 0 To GridView1.DataRowCount - 1
-                        Dim takip As String = CType(GridView1.GetRowCellValue(a, "SIPHARTAKIPNO"), Object).ToString.Trim
-                        Dim stkkod As String = CType(GridView1.GetRowCellValue(a, "SIPHARSTKKOD"), Object).ToString.Trim
-                        Dim stkcins As String = CType(GridView1.GetRowCellValue(a, "SIPHARSTKCINS"), Object).ToString.Trim
-                        ' Empty cells are stored as 0. The Decimal is held as a String before
-                        ' DecimalToSting formats it for the SQL text.
-                        Dim Miktar As String = If(CType(GridView1.GetRowCellValue(a, "SIPHAREMRMIKTAR"), Object).ToString.Trim = "", 0, CDec(CType(GridView1.GetRowCellValue(a, "SIPHAREMRMIKTAR"), Object).ToString.Trim))
-                        Dim sipmiktar As String = If(CType(GridView1.GetRowCellValue(a, "SIPHARMIKTAR"), Object).ToString.Trim = "", 0, CDec(CType(GridView1.GetRowCellValue(a, "SIPHARMIKTAR"), Object).ToString.Trim))
-                        Dim carkod As String = CType(GridView1.GetRowCellValue(a, "SIPFISCARKOD"), Object).ToString.Trim
-                        Dim cartext As String = CType(GridView1.GetRowCellValue(a, "SIPFISCARUNVAN"), Object).ToString.Trim
-                        Dim ambalajbrm As String = CType(GridView1.GetRowCellValue(a, "SEVKHARAMBALAJBRM"), Object).ToString.Trim
-                        Dim ambalajmktr As String = If(CType(GridView1.GetRowCellValue(a, "SEVKHARAMBALAJMIKTAR"), Object).ToString.Trim = "", 0, CDec(CType(GridView1.GetRowCellValue(a, "SEVKHARAMBALAJMIKTAR"), Object).ToString.Trim))
+                        Dim takip As String = GridView1.GetRowCellValue(a, "SIPHARTAKIPNO").ToString.Trim
+                        Dim stkkod As String = GridView1.GetRowCellValue(a, "SIPHARSTKKOD").ToString.Trim
+                        Dim stkcins As String = GridView1.GetRowCellValue(a, "SIPHARSTKCINS").ToString.Trim
+                        ' Empty cells are stored as 0.
+                        Dim Miktar As Decimal = If(GridView1.GetRowCellValue(a, "SIPHAREMRMIKTAR").ToString.Trim = "", 0, CDec(GridView1.GetRowCellValue(a, "SIPHAREMRMIKTAR").ToString.Trim))
+                        Dim sipmiktar As Decimal = If(GridView1.GetRowCellValue(a, "SIPHARMIKTAR").ToString.Trim = "", 0, CDec(GridView1.GetRowCellValue(a, "SIPHARMIKTAR").ToString.Trim))
+                        Dim carkod As String = GridView1.GetRowCellValue(a, "SIPFISCARKOD").ToString.Trim
+                        Dim cartext As String = GridView1.GetRowCellValue(a, "SIPFISCARUNVAN").ToString.Trim
+                        Dim ambalajbrm As String = GridView1.GetRowCellValue(a, "SEVKHARAMBALAJBRM").ToString.Trim
+                        Dim ambalajmktr As Decimal = If(GridView1.GetRowCellValue(a, "SEVKHARAMBALAJMIKTAR").ToString.Trim = "", 0, CDec(GridView1.GetRowCellValue(a, "SEVKHARAMBALAJMIKTAR").ToString.Trim))
                         ' SEVKHARSIPREFNO is always written as '0'.
                         Kmt.CommandText = "INSERT INTO " & Islemler.SirketName & "..TSEVKEMRHAR(SEVKHARFISID,SEVKEMRTAKIPNO,SEVKHARSTKKOD,SEVKHARSTKCINS,
 SEVKHARMIKTAR,SEVKHARCARKOD,SEVKHARCARUNVAN,SEVKHARSIPMIKTAR,SEVKHARAMBALAJBRM,SEVKHARAMBALAJMIKTAR,SEVKHARSIPREFNO) 
@@ -199,15 +198,15 @@ SET SEVKEMRTAR='" & Tarih & "',SEVKEMRSONTAR='" & Kayit & "',SEVKEMRSONKULKOD='"
 WHERE SEVKEMRID='" & Id & "'"
                     Kmt.ExecuteNonQuery()
                     For a = 0 To GridView1.DataRowCount - 1
-                        Dim takip As String = CType(GridView1.GetRowCellValue(a, "SIPHARTAKIPNO"), Object).ToString.Trim
-                        Dim stkkod As String = CType(GridView1.GetRowCellValue(a, "SIPHARSTKKOD"), Object).ToString.Trim
-                        Dim stkcins As String = CType(GridView1.GetRowCellValue(a, "SIPHARSTKCINS"), Object).ToString.Trim
-                        Dim Miktar As String = If(CType(GridView1.GetRowCellValue(a, "SIPHAREMRMIKTAR"), Object).ToString.Trim = "", 0, CDec(CType(GridView1.GetRowCellValue(a, "SIPHAREMRMIKTAR"), Object).ToString.Trim))
-                        Dim carkod As String = CType(GridView1.GetRowCellValue(a, "SIPFISCARKOD"), Object).ToString.Trim
-                        Dim cartext As String = CType(GridView1.GetRowCellValue(a, "SIPFISCARUNVAN"), Object).ToString.Trim
-                        Dim sipmiktar As String = If(CType(GridView1.GetRowCellValue(a, "SIPHARMIKTAR"), Object).ToString.Trim = "", 0, CDec(CType(GridView1.GetRowCellValue(a, "SIPHARMIKTAR"), Object).ToString.Trim))
-                        Dim ambalajbrm As String = CType(GridView1.GetRowCellValue(a, "SEVKHARAMBALAJBRM"), Object).ToString.Trim
-                        Dim ambalajmktr As String = If(CType(GridView1.GetRowCellValue(a, "SEVKHARAMBALAJMIKTAR"), Object).ToString.Trim = "", 0, CDec(CType(GridView1.GetRowCellValue(a, "SEVKHARAMBALAJMIKTAR"), Object).ToString.Trim))
+                        Dim takip As String = GridView1.GetRowCellValue(a, "SIPHARTAKIPNO").ToString.Trim
+                        Dim stkkod As String = GridView1.GetRowCellValue(a, "SIPHARSTKKOD").ToString.Trim
+                        Dim stkcins As String = GridView1.GetRowCellValue(a, "SIPHARSTKCINS").ToString.Trim
+                        Dim Miktar As Decimal = If(GridView1.GetRowCellValue(a, "SIPHAREMRMIKTAR").ToString.Trim = "", 0, CDec(GridView1.GetRowCellValue(a, "SIPHAREMRMIKTAR").ToString.Trim))
+                        Dim carkod As String = GridView1.GetRowCellValue(a, "SIPFISCARKOD").ToString.Trim
+                        Dim cartext As String = GridView1.GetRowCellValue(a, "SIPFISCARUNVAN").ToString.Trim
+                        Dim sipmiktar As Decimal = If(GridView1.GetRowCellValue(a, "SIPHARMIKTAR").ToString.Trim = "", 0, CDec(GridView1.GetRowCellValue(a, "SIPHARMIKTAR").ToString.Trim))
+                        Dim ambalajbrm As String = GridView1.GetRowCellValue(a, "SEVKHARAMBALAJBRM").ToString.Trim
+                        Dim ambalajmktr As Decimal = If(GridView1.GetRowCellValue(a, "SEVKHARAMBALAJMIKTAR").ToString.Trim = "", 0, CDec(GridView1.GetRowCellValue(a, "SEVKHARAMBALAJMIKTAR").ToString.Trim))
                         Kmt.CommandText = "update " & Islemler.SirketName & "..TSEVKEMRHAR
 set SEVKEMRTAKIPNO=@Takip,SEVKHARSTKKOD=@StkKod,SEVKHARSTKCINS=@StkCins,
 SEVKHARMIKTAR='" & Convert.DecimalToSting(Miktar) & "',SEVKHARCARKOD=@CarKod,SEVKHARCARUNVAN=@CarUnvan,
