@@ -59,16 +59,16 @@ Public Class FrmSevkEmrList
                 Dim SEVKHARSTKKOD As String = Row("SEVKHARSTKKOD").ToString
                 ' SEVKHARID has no grid column but comes from SELECT *, so the query must keep
                 ' returning it.
-                Dim SEVKHARID As String = Row("SEVKHARID")
-                Dim SEVKHARFISID As String = Row("SEVKHARFISID")
+                Dim SEVKHARID As Integer = Row("SEVKHARID")
+                Dim SEVKHARFISID As Integer = Row("SEVKHARFISID")
                 If FormDialog = True Then
-                    Result.Add(New IResult With {.SEVKEMRTAKIPNO = SEVKEMRTAKIPNO, .SEVKHARFISID = CInt(SEVKHARFISID), .SEVKHARID = CInt(SEVKHARID), .SEVKHARSTKKOD = SEVKHARSTKKOD})
+                    Result.Add(New IResult With {.SEVKEMRTAKIPNO = SEVKEMRTAKIPNO, .SEVKHARFISID = SEVKHARFISID, .SEVKHARID = SEVKHARID, .SEVKHARSTKKOD = SEVKHARSTKKOD})
                     ' Setting OK closes a form shown with ShowDialog, so only the row chosen here
                     ' is added to Result.
                     Me.DialogResult = System.Windows.Forms.DialogResult.OK
                 Else
                     Dim FrmSevk = New FrmSevkiyatEmr()
-                    FrmSevk.Eski(CInt(SEVKHARFISID))
+                    FrmSevk.Eski(SEVKHARFISID)
                     FrmSevk.ShowDialog()
                 End If
 
