@@ -1,7 +1,6 @@
 Imports System.Data.SqlClient
 Imports System.Text
 Imports ObredexCommon
-Imports ObredexCommon.Obredex.Data.Eta.Models
 
 Public Class FrmSevkBekleyenGiris
     ''' <summary>
@@ -54,11 +53,11 @@ AND SIPGENFTACKAPA=2 ORDER BY SIPFTNO"
         ' da was built on Komut, so each Fill runs whatever CommandText holds at that moment. Each
         ' Fill appends to DtList rather than replacing it. An ID with no matching order line adds
         ' no row, because of the SIPHAR filter in the WHERE clause.
-        For Each kayitlar In _List
+        For Each SevkHarId In _List
             Komut.CommandText = "SELECT TOP 1 *
             FROM " & Islemler.SirketName & "..TSEVKEMRHAR WITH(NOLOCK)
             LEFT JOIN " & Islemler.SirketName & "..SIPHAR WITH(NOLOCK)
-            ON TSEVKEMRHAR.SEVKEMRTAKIPNO = SIPHAR.SIPHARTAKIPNO  where SEVKHARID='" & kayitlar & "'
+            ON TSEVKEMRHAR.SEVKEMRTAKIPNO = SIPHAR.SIPHARTAKIPNO  where SEVKHARID='" & SevkHarId & "'
            AND SIPHAR.SIPHARAKFLAG=1 AND SIPHARGCFLAG=2"
 
             da.Fill(DtList)
@@ -107,38 +106,38 @@ AND SIPGENFTACKAPA=2 ORDER BY SIPFTNO"
         da3.Fill(dt3)
         For P = 0 To dt3.Rows.Count - 1
             Dim Tip As Integer = CInt(dt3(P)("SPTKONU").ToString)
-            Dim paketBilgi As String = dt3(P)("SPTACIKLAMA1").ToString
+            Dim Aciklama As String = dt3(P)("SPTACIKLAMA1").ToString
             Dim TanimliSayi As String = dt3(P)("SPTTAMSAYI1").ToString
             ' An empty amount or rate is read as 0 instead of failing CDec.
-            Dim TanimTarih As Decimal = If(dt3(P)("SPTTUTAR").ToString = "", 0, CDec(dt3(P)("SPTTUTAR").ToString))
-            Dim TanimtOran As Decimal = If(dt3(P)("SPTORAN").ToString = "", 0, CDec(dt3(P)("SPTORAN").ToString))
+            Dim TanimTutar As Decimal = If(dt3(P)("SPTTUTAR").ToString = "", 0, CDec(dt3(P)("SPTTUTAR").ToString))
+            Dim TanimOran As Decimal = If(dt3(P)("SPTORAN").ToString = "", 0, CDec(dt3(P)("SPTORAN").ToString))
             Select Case Tip
                 Case 85
-                    txtFatAdr1.Text = paketBilgi.ToString
+                    txtFatAdr1.Text = Aciklama
                 Case 86
-                    txtFatAdr2.Text = paketBilgi.ToString
+                    txtFatAdr2.Text = Aciklama
                 Case 87
-                    txtFatAdr3.Text = paketBilgi.ToString
+                    txtFatAdr3.Text = Aciklama
                 Case 89
-                    txtFatAdrIl.Text = paketBilgi.ToString
+                    txtFatAdrIl.Text = Aciklama
                 Case 90
-                    txtFatAdrIlce.Text = paketBilgi.ToString
+                    txtFatAdrIlce.Text = Aciklama
                 Case 91
-                    txtFatPostaKodu.Text = paketBilgi.ToString
+                    txtFatPostaKodu.Text = Aciklama
                 Case 84
-                    txtFatAdrTelNo.Text = paketBilgi.ToString
+                    txtFatAdrTelNo.Text = Aciklama
                 Case 83
-                    txtFatAdrYetkili.Text = paketBilgi.ToString
+                    txtFatAdrYetkili.Text = Aciklama
                 Case 88
-                    txtFatAdrUlke.Text = paketBilgi.ToString
+                    txtFatAdrUlke.Text = Aciklama
                 Case 80
                     AdrBekle = True
-                    txtFatAdresNo.EditValue = CInt(TanimliSayi.ToString)
+                    txtFatAdresNo.EditValue = CInt(TanimliSayi)
                     AdrBekle = False
                 Case 82
-                    txtSevkAdrTelNo.Text = paketBilgi.ToString
+                    txtSevkAdrTelNo.Text = Aciklama
                 Case 81
-                    txtSevkYetkili.Text = paketBilgi.ToString
+                    txtSevkYetkili.Text = Aciklama
             End Select
         Next
         ' This reuses da, and so Komut, with the new CommandText. Both address lookups share the
@@ -157,7 +156,7 @@ WHERE BASMODUL=2 AND BASKONU=41 ORDER BY BASITEMNO"
 
     End Sub
 
-    Private Sub txtAdresNo_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtSevkAdresNo.ButtonClick
+    Private Sub txtSevkAdresNo_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtSevkAdresNo.ButtonClick
         Try
             ' Index 1 is the ellipsis button with Alt+Enter from the designer. Index 0 is the
             ' plain dropdown and does nothing here. A confirmed pick overwrites every delivery
@@ -166,17 +165,17 @@ WHERE BASMODUL=2 AND BASKONU=41 ORDER BY BASITEMNO"
                 Dim frm As New ObredexCariForms.FrmListCarAdres(CarKod, ObredexCommon.Obredex.Enums.Moduller.Siparis)
                 If frm.ShowDialog = DialogResult.OK Then
                     AdrBekle = True
-                    txtSevkAdresNo.EditValue = CType(frm.IResult, ModelCariGrup.ADRESLER).ADRTIP
+                    txtSevkAdresNo.EditValue = frm.IResult.ADRTIP
                     AdrBekle = False
-                    txtSevkAdres.Text = CType(frm.IResult, ModelCariGrup.ADRESLER).ADRADRES1
-                    txtSevkAdres2.Text = CType(frm.IResult, ModelCariGrup.ADRESLER).ADRADRES2
-                    txtSevkAdres3.Text = CType(frm.IResult, ModelCariGrup.ADRESLER).ADRADRES3
-                    txtSevkUlke.Text = CType(frm.IResult, ModelCariGrup.ADRESLER).ADRULKE
-                    txtSevkIl.Text = CType(frm.IResult, ModelCariGrup.ADRESLER).ADRIL
-                    txtSevkIlce.Text = CType(frm.IResult, ModelCariGrup.ADRESLER).ADRILCE
-                    txtSevkPostaKodu.Text = CType(frm.IResult, ModelCariGrup.ADRESLER).ADRPOSTAKOD
-                    txtSevkAdrTelNo.Text = CType(frm.IResult, ModelCariGrup.ADRESLER).ADRTEL1
-                    txtSevkYetkili.Text = CType(frm.IResult, ModelCariGrup.ADRESLER).ADRYETKILI
+                    txtSevkAdres.Text = frm.IResult.ADRADRES1
+                    txtSevkAdres2.Text = frm.IResult.ADRADRES2
+                    txtSevkAdres3.Text = frm.IResult.ADRADRES3
+                    txtSevkUlke.Text = frm.IResult.ADRULKE
+                    txtSevkIl.Text = frm.IResult.ADRIL
+                    txtSevkIlce.Text = frm.IResult.ADRILCE
+                    txtSevkPostaKodu.Text = frm.IResult.ADRPOSTAKOD
+                    txtSevkAdrTelNo.Text = frm.IResult.ADRTEL1
+                    txtSevkYetkili.Text = frm.IResult.ADRYETKILI
                 End If
             End If
 
@@ -194,17 +193,17 @@ WHERE BASMODUL=2 AND BASKONU=41 ORDER BY BASITEMNO"
                 Dim frm As New ObredexCariForms.FrmListCarAdres(CarKod, ObredexCommon.Obredex.Enums.Moduller.Siparis)
                 If frm.ShowDialog = DialogResult.OK Then
                     AdrBekle = True
-                    txtFatAdresNo.EditValue = CType(frm.IResult, ModelCariGrup.ADRESLER).ADRTIP
+                    txtFatAdresNo.EditValue = frm.IResult.ADRTIP
                     AdrBekle = False
-                    txtFatAdr1.Text = CType(frm.IResult, ModelCariGrup.ADRESLER).ADRADRES1
-                    txtFatAdr2.Text = CType(frm.IResult, ModelCariGrup.ADRESLER).ADRADRES2
-                    txtFatAdr3.Text = CType(frm.IResult, ModelCariGrup.ADRESLER).ADRADRES3
-                    txtFatAdrUlke.Text = CType(frm.IResult, ModelCariGrup.ADRESLER).ADRULKE
-                    txtFatAdrIl.Text = CType(frm.IResult, ModelCariGrup.ADRESLER).ADRIL
-                    txtFatAdrIlce.Text = CType(frm.IResult, ModelCariGrup.ADRESLER).ADRILCE
-                    txtFatPostaKodu.Text = CType(frm.IResult, ModelCariGrup.ADRESLER).ADRPOSTAKOD
-                    txtFatAdrTelNo.Text = CType(frm.IResult, ModelCariGrup.ADRESLER).ADRTEL1
-                    txtFatAdrYetkili.Text = CType(frm.IResult, ModelCariGrup.ADRESLER).ADRYETKILI
+                    txtFatAdr1.Text = frm.IResult.ADRADRES1
+                    txtFatAdr2.Text = frm.IResult.ADRADRES2
+                    txtFatAdr3.Text = frm.IResult.ADRADRES3
+                    txtFatAdrUlke.Text = frm.IResult.ADRULKE
+                    txtFatAdrIl.Text = frm.IResult.ADRIL
+                    txtFatAdrIlce.Text = frm.IResult.ADRILCE
+                    txtFatPostaKodu.Text = frm.IResult.ADRPOSTAKOD
+                    txtFatAdrTelNo.Text = frm.IResult.ADRTEL1
+                    txtFatAdrYetkili.Text = frm.IResult.ADRYETKILI
                 End If
             End If
 
@@ -456,7 +455,7 @@ WHERE BASMODUL=2 AND BASKONU=41 ORDER BY BASITEMNO"
 SELECT TOP 1 * FROM ADRESLER WHERE ADRMODUL='" & ObredexCommon.Obredex.Enums.Moduller.Siparis & "' AND ADRKONU=1 AND ADRTIP='" & _adrNo & "' AND ADRKOD1=@CARKOD AND ADRITEMNO=@ADRNO"
             Else
                 Komut.CommandText = "DECLARE @ADRNO INT SET @ADRNO=(SELECT TOP 1 CARYAZADRNO FROM CARKART WITH(NOLOCK) WHERE CARKOD=@CARKOD)
-SELECT TOP 1 * FROM " & Islemler.SirketName & "..ADRESLER WHERE ADRMODUL='" & 43 & "' AND ADRKONU=1 AND ADRTIP='" & _adrNo & "' AND ADRKOD1=@CARKOD AND ADRITEMNO=@ADRNO"
+SELECT TOP 1 * FROM " & Islemler.SirketName & "..ADRESLER WHERE ADRMODUL='43' AND ADRKONU=1 AND ADRTIP='" & _adrNo & "' AND ADRKOD1=@CARKOD AND ADRITEMNO=@ADRNO"
             End If
 
             Dim dr As SqlDataReader = Komut.ExecuteReader
